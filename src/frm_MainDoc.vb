@@ -53,7 +53,7 @@ Public Class frm_MainDoc
     End Sub
 
     Private Sub bworkwer_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bworkwer.DoWork
-        pbar_1.Value = 0
+        bworkwer.ReportProgress(0)
         Dim progress As Integer = 0
         Dim totalFiles = 0
 

@@ -21,6 +21,8 @@ Public Class FormTests
                                     For Each f As Form In Application.OpenForms
                                         If f.Text = title AndAlso f.Visible Then
                                             Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
+                                            ' Mono's Invoke reads the handle too, so the cross-thread check goes off to answer.
+                                            Control.CheckForIllegalCrossThreadCalls = False
                                             f.Invoke(Sub() act(f))
                                             Return CStr(message)
                                         End If
@@ -132,6 +134,12 @@ Public Class FormTests
         File.Delete(Path.Combine(dir, "two.txt"))
         Dim out = Folder()
         Dim form = Picked(dir, out)
+        ' The cross-thread check is on, as under a debugger, until the worker's first progress (Mono's
+        ' message box from the worker fails it): a control touched by the worker before that fails the
+        ' run with a "Critical error!" box, answered so that the test fails.
+        Control.CheckForIllegalCrossThreadCalls = True
+        AddHandler form.bworkwer.ProgressChanged, Sub() Control.CheckForIllegalCrossThreadCalls = False
+        Answer("Critical error!", Sub(f) f.AcceptButton.PerformClick())
         Assert.Equal("All files converted! Closing program", Converted(form, "Done!"))
         Assert.Equal(100, form.pbar_1.Value)
         Assert.Equal({"one.docx", "two.docx"}, Directory.GetFiles(out).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
