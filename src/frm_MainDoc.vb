@@ -86,7 +86,7 @@ Public Class frm_MainDoc
                                     bworkwer.ReportProgress(progress / totalFiles * 100)
 
                                     '--- GET FILE NAME
-                                    Dim fileName = file.ToString.LastIndexOf(Path.DirectorySeparatorChar) + 1
+                                    Dim fileNameStart = file.ToString.LastIndexOf(Path.DirectorySeparatorChar) + 1
 
                                     '---- START WORD PROGRAM FOR EACH FILE AND CONVERT
                                     docBook = docApp.Documents.Open(file)
@@ -94,7 +94,7 @@ Public Class frm_MainDoc
                                     ' The output keeps the input name and adds "x". For example,
                                     ' "/in/a.doc" gives index 4, then "a.doc", and is saved as
                                     ' "a.docx" in folderOut.
-                                    docBook.SaveAs2(FileName:=folderOut + Path.DirectorySeparatorChar + file.ToString.Substring(fileName) + "x", FileFormat:=WdSaveFormat.wdFormatDocumentDefault, CompatibilityMode:=WdCompatibilityMode.wdCurrent)
+                                    docBook.SaveAs2(FileName:=folderOut + Path.DirectorySeparatorChar + file.ToString.Substring(fileNameStart) + "x", FileFormat:=WdSaveFormat.wdFormatDocumentDefault, CompatibilityMode:=WdCompatibilityMode.wdCurrent)
                                     docBook.Close()
 
                                 End If
