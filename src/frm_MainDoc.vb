@@ -18,13 +18,13 @@ Public Class frm_MainDoc
         Dim browse As New FolderBrowserDialog
         browse.ShowDialog()
 
-        folderIn = browse.SelectedPath.ToString
+        folderIn = browse.SelectedPath
         tb_folderIn.Text = folderIn
         If folderIn <> "" Then
                 For Each file In My.Computer.FileSystem.GetFiles(folderIn)
                     ' Only names ending in lowercase ".doc" match, so ".docx" files are left out.
-                    If file.ToString.EndsWith(".doc") Then
-                        lb_files.Items.Add(file.ToString)
+                    If file.EndsWith(".doc") Then
+                        lb_files.Items.Add(file)
                         x = x + 1
                     End If
                 Next
@@ -37,7 +37,7 @@ Public Class frm_MainDoc
         Dim browse As New FolderBrowserDialog
         browse.ShowDialog()
 
-        folderOut = browse.SelectedPath.ToString
+        folderOut = browse.SelectedPath
         tb_folderOut.Text = folderOut
     End Sub
 
@@ -60,7 +60,7 @@ Public Class frm_MainDoc
         If folderIn <> "" Then
             ' The files are counted first so the progress percentage has its total.
             For Each file In My.Computer.FileSystem.GetFiles(folderIn)
-                If file.ToString.EndsWith(".doc") Then
+                If file.EndsWith(".doc") Then
                     totalFiles = totalFiles + 1
                 End If
             Next
@@ -77,7 +77,7 @@ Public Class frm_MainDoc
 
                             For Each file In My.Computer.FileSystem.GetFiles(folderIn)
 
-                                If file.ToString.EndsWith(".doc") Then
+                                If file.EndsWith(".doc") Then
 
                                     progress = progress + 1
                                     ' VB "/" divides as Double, and the result is rounded to an
@@ -86,7 +86,7 @@ Public Class frm_MainDoc
                                     bworkwer.ReportProgress(progress / totalFiles * 100)
 
                                     '--- GET FILE NAME
-                                    Dim fileNameStart = file.ToString.LastIndexOf(Path.DirectorySeparatorChar) + 1
+                                    Dim fileNameStart = file.LastIndexOf(Path.DirectorySeparatorChar) + 1
 
                                     '---- START WORD PROGRAM FOR EACH FILE AND CONVERT
                                     docBook = docApp.Documents.Open(file)
@@ -94,7 +94,7 @@ Public Class frm_MainDoc
                                     ' The output keeps the input name and adds "x". For example,
                                     ' "/in/a.doc" gives index 4, then "a.doc", and is saved as
                                     ' "a.docx" in folderOut.
-                                    docBook.SaveAs2(FileName:=folderOut + Path.DirectorySeparatorChar + file.ToString.Substring(fileNameStart) + "x", FileFormat:=WdSaveFormat.wdFormatDocumentDefault, CompatibilityMode:=WdCompatibilityMode.wdCurrent)
+                                    docBook.SaveAs2(FileName:=folderOut + Path.DirectorySeparatorChar + file.Substring(fileNameStart) + "x", FileFormat:=WdSaveFormat.wdFormatDocumentDefault, CompatibilityMode:=WdCompatibilityMode.wdCurrent)
                                     docBook.Close()
 
                                 End If
